@@ -30,6 +30,28 @@ public interface _cBarCode
     void save([In, MarshalAs(UnmanagedType.BStr)] string FileName);
     [DispId(0x6003000e), MethodImpl(MethodImplOptions.InternalCall)]
     void Copy();
+    [DispId(1745027080)]
+    BarCodeFonts CodeName { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+    [DispId(1745027079)]
+    string Value { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] get; [param: In, MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] set; }
+}
+
+/// <summary>
+/// The control's event interface; the control raises no events, so it has no members.
+/// </summary>
+[ComImport, Guid("2BA7430A-2D12-4EEB-8277-9C9A3F17D88E"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType((short) 4240)]
+public interface __cBarCode
+{
+}
+
+[ComVisible(false), ComEventInterface(typeof(__cBarCode), typeof(__cBarCode_EventProvider)), TypeLibType((short) 16)]
+public interface __cBarCode_Event
+{
+}
+
+[ComImport, Guid("223B4FF3-2984-4960-834F-2C606BB14EDF"), CoClass(typeof(cBarCodeClass))]
+public interface cBarCode : _cBarCode, __cBarCode_Event
+{
 }
 
 /// <summary>
@@ -99,6 +121,8 @@ internal sealed partial class __cBarCode_EventProvider : __cBarCode_Event, IDisp
 [ComImport, ClassInterface(ClassInterfaceType.None), Guid("650D8B40-E18E-4EDA-BF1C-C2FBE91788FA"), TypeLibType((short) 32), ComSourceInterfaces("BARCODE_ACTIVEX.__cBarCode" + "\x0000\x0000")]
 public class cBarCodeClass : _cBarCode, cBarCode, __cBarCode_Event
 {
+    [MethodImpl(MethodImplOptions.InternalCall)]
+    public virtual extern void _VtblGap7_482();
     [DispId(0x60030009), MethodImpl(MethodImplOptions.InternalCall)]
     public virtual extern int Init([In, MarshalAs(UnmanagedType.BStr), Optional] string sKey);
     [DispId(0x6003000a), MethodImpl(MethodImplOptions.InternalCall)]
@@ -109,6 +133,10 @@ public class cBarCodeClass : _cBarCode, cBarCode, __cBarCode_Event
     public virtual extern void save([In, MarshalAs(UnmanagedType.BStr)] string FileName);
     [DispId(0x6003000e), MethodImpl(MethodImplOptions.InternalCall)]
     public virtual extern void Copy();
+    [DispId(1745027080)]
+    public virtual extern BarCodeFonts CodeName { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+    [DispId(1745027079)]
+    public virtual extern string Value { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] get; [param: In, MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] set; }
 }
 
 }
