@@ -8,7 +8,7 @@ namespace AxBARCODE_ACTIVEX
 	/// Wrapper class for the .NET control that exposes all the methods of the native ActiveX control.
 	/// </summary>
 	[DesignTimeVisibleAttribute(true), System.Windows.Forms.AxHost.Clsid("{650d8b40-e18e-4eda-bf1c-c2fbe91788fa}")]
-	public class AxcBarCode : System.Windows.Forms.AxHost
+	public partial class AxcBarCode : System.Windows.Forms.AxHost
 	{
 		/// <summary>
 		/// Stays null until AttachInterfaces succeeds, which happens only after the native control
