@@ -1,6 +1,5 @@
 namespace BARCODE_ACTIVEX
 {
-	using System;
 	using System.Runtime.InteropServices;
 
 internal sealed partial class __cBarCode_EventProvider
