@@ -45,8 +45,9 @@ Inherits System.Windows.Forms.Form
     On Error GoTo errorHanler_btnSave
     SaveFileDialog1.Filter = "Bitmaps|*.bmp"
     SaveFileDialog1.FileName = ""
-    SaveFileDialog1.ShowDialog()
-    AxcBarCode1.save(SaveFileDialog1.FileName)
+    If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+      AxcBarCode1.save(SaveFileDialog1.FileName)
+    End If
 errorHanler_btnSave:
   End Sub
 
