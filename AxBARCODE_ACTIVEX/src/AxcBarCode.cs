@@ -117,10 +117,8 @@ namespace AxBARCODE_ACTIVEX
 			// treats the key argument as omitted; calling Init(string) with null or an empty
 			// string would send an actual value instead.
 			object[] p = new object[1]{System.Reflection.Missing.Value};
-			Type type = typeof(BARCODE_ACTIVEX._cBarCode);
-			System.Reflection.MethodInfo m = type.GetMethod("Init");
-			int result = (int)m.Invoke((object)this.ocx, p);
-			return result;
+			System.Reflection.MethodInfo m = typeof(BARCODE_ACTIVEX._cBarCode).GetMethod("Init");
+			return (int)m.Invoke(this.ocx, p);
 		}
 
 		public virtual int Init(string sKey)
