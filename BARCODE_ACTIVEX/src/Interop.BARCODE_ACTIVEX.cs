@@ -106,9 +106,8 @@ internal sealed partial class __cBarCode_EventProvider : __cBarCode_Event, IDisp
     private void Init()
     {
         UCOMIConnectionPoint point = null;
-        // The connection point is looked up by this interface ID; it must match the component's
-        // event interface or the lookup fails.
-        Guid riid = new Guid(new byte[] { 10, 0x43, 0xa7, 0x2b, 0x12, 0x2d, 0xeb, 0x4e, 130, 0x77, 0x9c, 0x9a, 0x3f, 0x17, 0xd8, 0x8e });
+        // The connection point is looked up by the ID of the component's event interface.
+        Guid riid = typeof(__cBarCode).GUID;
         this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out point);
         this.m_ConnectionPoint = point;
         this.m_aEventSinkHelpers = new ArrayList();
