@@ -6,7 +6,7 @@ namespace BARCODE_ACTIVEX
 	using System.Runtime.InteropServices;
 
 
-[ComImport, Guid("223B4FF3-2984-4960-834F-2C606BB14EDF"), TypeLibType((short) 4304)]
+[ComImport, Guid("223B4FF3-2984-4960-834F-2C606BB14EDF"), TypeLibType(4304)]
 public interface _cBarCode
 {
     /// <summary>
@@ -39,12 +39,12 @@ public interface _cBarCode
 /// <summary>
 /// The control's event interface; the control raises no events, so it has no members.
 /// </summary>
-[ComImport, Guid("2BA7430A-2D12-4EEB-8277-9C9A3F17D88E"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType((short) 4240)]
+[ComImport, Guid("2BA7430A-2D12-4EEB-8277-9C9A3F17D88E"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType(4240)]
 public interface __cBarCode
 {
 }
 
-[ComVisible(false), ComEventInterface(typeof(__cBarCode), typeof(__cBarCode_EventProvider)), TypeLibType((short) 16)]
+[ComVisible(false), ComEventInterface(typeof(__cBarCode), typeof(__cBarCode_EventProvider)), TypeLibType(16)]
 public interface __cBarCode_Event
 {
 }
@@ -117,7 +117,7 @@ internal sealed partial class __cBarCode_EventProvider : __cBarCode_Event, IDisp
 /// <summary>
 /// ComSourceInterfaces names the event interface by its full type name, ending in a double null.
 /// </summary>
-[ComImport, ClassInterface(ClassInterfaceType.None), Guid("650D8B40-E18E-4EDA-BF1C-C2FBE91788FA"), TypeLibType((short) 32), ComSourceInterfaces("BARCODE_ACTIVEX.__cBarCode" + "\x0000\x0000")]
+[ComImport, ClassInterface(ClassInterfaceType.None), Guid("650D8B40-E18E-4EDA-BF1C-C2FBE91788FA"), TypeLibType(32), ComSourceInterfaces("BARCODE_ACTIVEX.__cBarCode" + "\x0000\x0000")]
 public class cBarCodeClass : _cBarCode, cBarCode, __cBarCode_Event
 {
     [MethodImpl(MethodImplOptions.InternalCall)]
